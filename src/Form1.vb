@@ -8,7 +8,7 @@ Public Class Form1
 	Dim pathF As String
     Function getext(nomFile As String) As String
         If CheckBox_extension.Checked = False Then
-            Return Path.GetFileNameWithoutExtension(nomFile)
+            Return Path.ChangeExtension(nomFile, Nothing)
         Else
             Return nomFile
         End If
