@@ -133,6 +133,10 @@ Public Class Form1
            
         Catch ex As IndexOutOfRangeException
 
+        Catch ex As IOException
+            TextBox1.Text = ex.Message
+        Catch ex As UnauthorizedAccessException
+            TextBox1.Text = ex.Message
         End Try
 
     End Sub

@@ -48,6 +48,13 @@ Public Class Form1Tests
         Assert.Equal("(1)", form.Label_nb_dossiers.Text)
         Assert.Equal(form.ProgressBar.Maximum, form.ProgressBar.Value)
         Assert.Equal(3, form.ProgressBar.Maximum)
+        ' A folder that is not there is told in the list instead of stopping the program.
+        Directory.Delete(folder, True)
+        Using missing As New Form1()
+            missing.Show()
+            Assert.Contains(folder, missing.TextBox1.Text)
+        End Using
+        Directory.CreateDirectory(folder)
     End Sub
 
     <Fact>
