@@ -202,8 +202,14 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' pathF is set by listeur at load, so a click always has a folder. For "C:\Data" the list
         ' is written to "C:\Data.txt", beside the folder rather than inside it.
-        System.IO.File.WriteAllText(pathF + ".txt", TextBox1.Text)
-        MsgBox("La liste a été enregistrée dans le fichier " & pathF + ".txt", vbInformation, "Enregistré")
+        Try
+            System.IO.File.WriteAllText(pathF + ".txt", TextBox1.Text)
+            MsgBox("La liste a été enregistrée dans le fichier " & pathF + ".txt", vbInformation, "Enregistré")
+        Catch ex As UnauthorizedAccessException
+            MsgBox(ex.Message, vbCritical, "Erreur")
+        Catch ex As IOException
+            MsgBox(ex.Message, vbCritical, "Erreur")
+        End Try
 
     End Sub
     

@@ -122,6 +122,10 @@ Public Class Form1Tests
         Assert.Equal("Enregistré", ClickAndCloseMessageBox(form.Button1))
         Assert.Equal(form.TextBox1.Text, File.ReadAllText(folder & ".txt"))
         File.Delete(folder & ".txt")
+        ' A place that can't be written gets an error message instead of stopping the program.
+        Directory.CreateDirectory(folder & ".txt")
+        Assert.Equal("Erreur", ClickAndCloseMessageBox(form.Button1))
+        Directory.Delete(folder & ".txt")
     End Sub
 
     <Fact>
