@@ -45,10 +45,9 @@ Public Class Form1
             Return i.ToString("0 B")
         End If
 
-        ' i is a Long, so the quotient is rounded to a whole number. For example, 12345 bytes
-        ' gives 12.345, which is stored as 12 and shown as "12 Kb".
-        i = i / rSize
-        sFolderSize = i.ToString("0.### ") & Unit1
+        ' The quotient is kept as a Double, so 12345 bytes gives 12.345 and is shown as "12.345 Kb".
+        rSize = i / rSize
+        sFolderSize = rSize.ToString("0.### ") & Unit1
 
         Return sFolderSize
 

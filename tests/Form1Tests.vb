@@ -7,6 +7,7 @@ Public Class Form1Tests
 
     Private ReadOnly folder As String = Environment.GetCommandLineArgs()(1)
     Private ReadOnly form As Form1
+    Private ReadOnly point As String = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
 
     Public Sub New()
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
@@ -43,7 +44,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartListsFilesWithSizesAndCounts()
-        Assert.Equal({"a - 5 B", "big - 12 Kb"}, Lines().OrderBy(Function(l) l).ToArray())
+        Assert.Equal({"a - 5 B", "big - 12" & point & "345 Kb"}, Lines().OrderBy(Function(l) l).ToArray())
         Assert.Equal("(2)", form.Label_nb_fichiers.Text)
         Assert.Equal("(1)", form.Label_nb_dossiers.Text)
         Assert.Equal(form.ProgressBar.Maximum, form.ProgressBar.Value)
@@ -148,8 +149,8 @@ Public Class Form1Tests
     <Fact>
     Public Sub SizesStepByThousandFromBytesToUnits()
         Assert.Equal("9998 B", form.GetSizeReadable(9998))
-        Assert.Equal("12 Kb", form.GetSizeReadable(12345))
-        Assert.Equal("13 Mb", form.GetSizeReadable(12500001))
+        Assert.Equal("12" & point & "345 Kb", form.GetSizeReadable(12345))
+        Assert.Equal("12" & point & "5 Mb", form.GetSizeReadable(12500001))
         Assert.Equal("10 Gb", form.GetSizeReadable(9999999999))
         Assert.Equal("10 Tb", form.GetSizeReadable(10 ^ 13))
         Assert.Equal("10 Pb", form.GetSizeReadable(10 ^ 16))
