@@ -72,17 +72,17 @@ Public Class Form1
             Dim repertoires As String()
             repertoires = IO.Directory.GetDirectories(pathF)
 
-            Dim NbrFichier As Object
-            NbrFichier = MyDirInfo.GetFiles("*.*")
-            Dim NbrDossier As Object
-            NbrDossier = MyDirInfo.GetDirectories("*.*")
+            Dim fichiers As FileInfo()
+            fichiers = MyDirInfo.GetFiles("*.*")
+            Dim dossiers As DirectoryInfo()
+            dossiers = MyDirInfo.GetDirectories("*.*")
 
             ' These counts cover everything in the folder, regardless of which checkboxes are
             ' ticked.
-            Label_nb_fichiers.Text = "(" & NbrFichier.Length.ToString & ")"
-            Label_nb_dossiers.Text = "(" & NbrDossier.Length.ToString & ")"
+            Label_nb_fichiers.Text = "(" & fichiers.Length.ToString & ")"
+            Label_nb_dossiers.Text = "(" & dossiers.Length.ToString & ")"
 
-            ProgressBar.Maximum = NbrDossier.Length + NbrFichier.Length
+            ProgressBar.Maximum = dossiers.Length + fichiers.Length
 
             If CheckBox_fichiers.Checked = True Then
                 For Each Fi As System.IO.FileInfo In MyDirInfo.GetFiles
@@ -97,7 +97,7 @@ Public Class Form1
                         TextBox1.Text = TextBox1.Text & getext(Fi.Name)
                     End If
                     If CheckBox_taille.Checked = True Then
-                        TextBox1.Text = TextBox1.Text & " - " & GetSizeReadable(Fi.Length).ToString
+                        TextBox1.Text = TextBox1.Text & " - " & GetSizeReadable(Fi.Length)
 
                     End If
 
@@ -110,16 +110,16 @@ Public Class Form1
 
             If CheckBox_dossiers.Checked = True Then
 
-                For Each dirs As String In repertoires
+                For Each repertoire As String In repertoires
 
                     If CheckBox_racine.Checked = True Then
-                        TextBox1.Text = TextBox1.Text & "[" & dirs & "]"
+                        TextBox1.Text = TextBox1.Text & "[" & repertoire & "]"
 
                     Else
                     
                         ' This keeps only the last path segment, so "C:\Windows" becomes
                         ' "Windows".
-                        TextBox1.Text = TextBox1.Text & "[" & dirs.Split(Path.DirectorySeparatorChar).Last & "]"
+                        TextBox1.Text = TextBox1.Text & "[" & repertoire.Split(Path.DirectorySeparatorChar).Last & "]"
                     End If
 
                     ProgressBar.Value = ProgressBar.Value + 1
