@@ -189,7 +189,7 @@ Public Class Form1
         listeur()
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_extension.CheckedChanged
+    Private Sub CheckBox_extension_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_extension.CheckedChanged
         listeur()
     End Sub
 
