@@ -17,39 +17,35 @@ Public Class Form1
 
     Function GetSizeReadable(ByVal i As Long)
 
-        Dim sFolderSize As String
-        Dim Unit1 As String
+        Dim Unit As String
         Dim rSize As Double
 
         ' The thresholds are strings that VB converts to numbers for the comparison, and the units
         ' step by 1000, not 1024. Sizes up to 9999 bytes stay in bytes.
         If i >= "9999999999999999999" Then
-            Unit1 = "Eb"
+            Unit = "Eb"
             rSize = 1000000000000000000
         ElseIf i >= "9999999999999999" Then
-            Unit1 = "Pb"
+            Unit = "Pb"
             rSize = 1000000000000000
         ElseIf i >= "9999999999999" Then
-            Unit1 = "Tb"
+            Unit = "Tb"
             rSize = 1000000000000
         ElseIf i >= "9999999999" Then
-            Unit1 = "Gb"
+            Unit = "Gb"
             rSize = 1000000000
         ElseIf i >= "9999999" Then
-            Unit1 = "Mb"
+            Unit = "Mb"
             rSize = 1000000
         ElseIf i >= "9999" Then
-            Unit1 = "Kb"
+            Unit = "Kb"
             rSize = 1000
         Else
             Return i.ToString("0 B")
         End If
 
-        ' The quotient is kept as a Double, so 12345 bytes gives 12.345 and is shown as "12.345 Kb".
-        rSize = i / rSize
-        sFolderSize = rSize.ToString("0.### ") & Unit1
-
-        Return sFolderSize
+        ' The quotient is a Double, so 12345 bytes gives 12.345 and is shown as "12.345 Kb".
+        Return (i / rSize).ToString("0.### ") & Unit
 
     End Function
      
